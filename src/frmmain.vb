@@ -23,8 +23,7 @@ Public Class frmmain
         Dim cn As New SqlCeConnection
         Dim cm As New SqlCeCommand
         cn.ConnectionString = "Data Source=" & Application.StartupPath & "\Data.sdf"
-        Dim id, ii As Integer
-        Dim chk As String
+        Dim id As Integer
         cm.CommandText = "select max(ID) from motakefin"
         cn.Open()
         cm.Connection = cn
@@ -55,40 +54,9 @@ Public Class frmmain
         Timer1.Start()
         DataGridView1.Font = New Font("Tahoma", 9)
         DataGridView1.DataSource = GetData("select * from motakefin")
-        ' Column indexes follow the physical column order of motakefin as returned by select *.
-        ' Index 10 is tedad and index 11 is email, which is not the order of the insert's column
-        ' list. btndetail, btnedit and btnkart read cells by these same indexes, so reordering the
-        ' table's columns breaks all of them together.
-        DataGridView1.Columns.Item(0).HeaderText = "شماره ثبت"
-        DataGridView1.Columns.Item(1).HeaderText = "نام"
-        DataGridView1.Columns.Item(2).HeaderText = "نام خانوادگی"
-        DataGridView1.Columns.Item(3).HeaderText = "نام پدر"
-        DataGridView1.Columns.Item(4).HeaderText = "کد ملی"
-        DataGridView1.Columns.Item(5).HeaderText = "تحصیلات"
-        DataGridView1.Columns.Item(6).HeaderText = "شغل"
-        DataGridView1.Columns.Item(7).HeaderText = "تلفن"
-        DataGridView1.Columns.Item(8).HeaderText = "سن"
-        DataGridView1.Columns.Item(9).HeaderText = "وضعیت تأهل"
-        DataGridView1.Columns.Item(10).HeaderText = "تعداد حضور"
-        DataGridView1.Columns.Item(11).HeaderText = "ایمیل"
-        DataGridView1.Columns.Item(12).HeaderText = "آدرس"
         If DataGridView1.Rows.Count > 0 Then
             DataGridView1.CurrentRow.Selected = True
         End If
-        cm.CommandText = "select chk from admin"
-        cm.Connection = cn
-        chk = CStr(cm.ExecuteScalar)
-        ' chk holds one flag per grid column. Character n shows column n-1 when it is "1", and any
-        ' other character hides it. For example, "1110000000000" shows only the first three
-        ' columns. Mid returns an empty string past the end, so a shorter string hides the
-        ' remaining columns. The HTML, print and Excel exports all follow these Visible flags.
-        For ii = 1 To 13
-            If Mid(chk, ii, 1) = "1" Then
-                DataGridView1.Columns(ii - 1).Visible = True
-            Else
-                DataGridView1.Columns(ii - 1).Visible = False
-            End If
-        Next
         DataGridView1.Sort(DataGridView1.Columns(0), ComponentModel.ListSortDirection.Ascending)
     End Sub
 
@@ -490,8 +458,45 @@ Public Class frmmain
         System.Diagnostics.Process.Start("www.telneto.net")
     End Sub
 
+    ''' <summary>
+    ''' Sets the Persian headers and admin.chk's column choice after every load of the grid: Mono's
+    ''' DataGridView makes its columns anew for each new data source, where .NET keeps the ones that
+    ''' match, so setting them once in frmmain_Load is not enough there.
+    ''' </summary>
     Private Sub DataGridView1_DataSourceChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles DataGridView1.DataSourceChanged
-
+        ' GetData returns a table without columns when its query fails.
+        If DataGridView1.Columns.Count = 0 Then Exit Sub
+        Dim ii As Integer
+        Dim chk As String
+        ' Column indexes follow the physical column order of motakefin as returned by select *.
+        ' Index 10 is tedad and index 11 is email, which is not the order of the insert's column
+        ' list. btndetail, btnedit and btnkart read cells by these same indexes, so reordering the
+        ' table's columns breaks all of them together.
+        DataGridView1.Columns.Item(0).HeaderText = "شماره ثبت"
+        DataGridView1.Columns.Item(1).HeaderText = "نام"
+        DataGridView1.Columns.Item(2).HeaderText = "نام خانوادگی"
+        DataGridView1.Columns.Item(3).HeaderText = "نام پدر"
+        DataGridView1.Columns.Item(4).HeaderText = "کد ملی"
+        DataGridView1.Columns.Item(5).HeaderText = "تحصیلات"
+        DataGridView1.Columns.Item(6).HeaderText = "شغل"
+        DataGridView1.Columns.Item(7).HeaderText = "تلفن"
+        DataGridView1.Columns.Item(8).HeaderText = "سن"
+        DataGridView1.Columns.Item(9).HeaderText = "وضعیت تأهل"
+        DataGridView1.Columns.Item(10).HeaderText = "تعداد حضور"
+        DataGridView1.Columns.Item(11).HeaderText = "ایمیل"
+        DataGridView1.Columns.Item(12).HeaderText = "آدرس"
+        chk = CStr(GetData("select chk from admin").Rows(0)(0))
+        ' chk holds one flag per grid column. Character n shows column n-1 when it is "1", and any
+        ' other character hides it. For example, "1110000000000" shows only the first three
+        ' columns. Mid returns an empty string past the end, so a shorter string hides the
+        ' remaining columns. The HTML, print and Excel exports all follow these Visible flags.
+        For ii = 1 To 13
+            If Mid(chk, ii, 1) = "1" Then
+                DataGridView1.Columns(ii - 1).Visible = True
+            Else
+                DataGridView1.Columns(ii - 1).Visible = False
+            End If
+        Next
     End Sub
 
     ''' <summary>

@@ -2,10 +2,7 @@ Imports System.IO
 
 Public Class ExportTests
 
-    ''' <summary>
-    ''' Registers two participants, the first with every field that the card prints, and opens frmmain
-    ''' again: a save reloads the grid, which sets its headers back to the column names until Load.
-    ''' </summary>
+    ''' <summary>Registers two participants, the first with every field that the card prints.</summary>
     Private Shared Function Registered() As etekaf.frmmain
         Dim main = UI.Main()
         main.txtpedar.Text = "حسن"
@@ -13,8 +10,7 @@ Public Class ExportTests
         main.txtsen.Text = "27"
         UI.Register(main, "1", "علی", "کریمی")
         UI.Register(main, "2", "رضا", "رضایی")
-        main.Close()
-        Return UI.Main()
+        Return main
     End Function
 
     <Fact>

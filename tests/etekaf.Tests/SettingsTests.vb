@@ -24,6 +24,9 @@ Public Class SettingsTests
                    Assert.Equal("مسجد امام", main.Label17.Text)
                    Dim hidden = {2, 11}
                    Assert.Equal(hidden, main.DataGridView1.Columns.Cast(Of DataGridViewColumn).Where(Function(column) Not column.Visible).Select(Function(column) column.Index))
+                   main.btnup.PerformClick()
+                   Assert.Equal(hidden, main.DataGridView1.Columns.Cast(Of DataGridViewColumn).Where(Function(column) Not column.Visible).Select(Function(column) column.Index))
+                   Assert.Equal("نام پدر", main.DataGridView1.Columns(3).HeaderText)
 
                    settings.Close()
                    main.Close()
