@@ -8,6 +8,11 @@ Public Class SettingsTests
         Return Application.OpenForms.OfType(Of etekaf.frmtanzim).Single()
     End Function
 
+    ''' <summary>The indexes of frmmain's hidden grid columns.</summary>
+    Private Shared Function HiddenColumns(ByVal main As etekaf.frmmain) As IEnumerable(Of Integer)
+        Return main.DataGridView1.Columns.Cast(Of DataGridViewColumn).Where(Function(column) Not column.Visible).Select(Function(column) column.Index)
+    End Function
+
     <Fact>
     Public Sub Settings_save_the_mosque_and_columns_and_apply_them_to_the_register()
         UI.Run(Sub(ui)
@@ -23,16 +28,16 @@ Public Class SettingsTests
                    Assert.Equal("1101111111101", UI.Admin()("chk"))
                    Assert.Equal("مسجد امام", main.Label17.Text)
                    Dim hidden = {2, 11}
-                   Assert.Equal(hidden, main.DataGridView1.Columns.Cast(Of DataGridViewColumn).Where(Function(column) Not column.Visible).Select(Function(column) column.Index))
+                   Assert.Equal(hidden, HiddenColumns(main))
                    main.btnup.PerformClick()
-                   Assert.Equal(hidden, main.DataGridView1.Columns.Cast(Of DataGridViewColumn).Where(Function(column) Not column.Visible).Select(Function(column) column.Index))
+                   Assert.Equal(hidden, HiddenColumns(main))
                    Assert.Equal("نام پدر", main.DataGridView1.Columns(3).HeaderText)
 
                    settings.Close()
                    main.Close()
                    main = UI.Main()
                    Assert.Equal("مسجد امام", main.Label17.Text)
-                   Assert.Equal(hidden, main.DataGridView1.Columns.Cast(Of DataGridViewColumn).Where(Function(column) Not column.Visible).Select(Function(column) column.Index))
+                   Assert.Equal(hidden, HiddenColumns(main))
                    settings = OpenSettings(main)
                    Assert.Equal({True, False, True, True, True, True, True, True, True, True, False, True},
                                 {settings.chkname, settings.chkfamily, settings.chkpedar, settings.chkmelli, settings.chktahsilat, settings.chkshoghl,
