@@ -23,6 +23,8 @@ Friend Class UI
 
     Friend Shared Sub Run(ByVal body As Action(Of UI))
         File.Copy(Path.Combine(Folder, "shipped", "Data.sdf"), Path.Combine(Folder, "Data.sdf"), True)
+        ' Mono's file dialogs fall back to the Desktop folder when the folder they remember is gone, and refuse every name where that is missing.
+        Environment.SetEnvironmentVariable("XDG_DESKTOP_DIR", Folder)
         Dim failure As ExceptionDispatchInfo = Nothing
         Dim thread As New Thread(Sub()
                                      Dim ui As New UI
