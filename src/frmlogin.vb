@@ -1,5 +1,3 @@
-Imports System.Data.SqlServerCe
-
 Public Class frmlogin
 
     ''' <summary>
@@ -7,15 +5,7 @@ Public Class frmlogin
     ''' otherwise warns and stays.
     ''' </summary>
     Private Sub btnenter_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnenter.Click
-        Dim con As New SqlCeConnection
-        Dim cmd As New SqlCeCommand
-        con.ConnectionString = "Data Source=" + Application.StartupPath + "\Data.sdf"
-        cmd.CommandText = "select password from admin"
-        con.Open()
-        cmd.Connection = con
-        Dim pass As String = cmd.ExecuteScalar
-        con.Close()
-        If txtramz.Text = pass Then
+        If txtramz.Text = GetData("select password from admin").Rows(0)(0) Then
             txtramz.Text = ""
             frmmain.Show()
             Me.Hide()
