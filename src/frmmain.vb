@@ -51,6 +51,7 @@ Public Class frmmain
         cm.Connection = cn
         ' btnkart_Click prints this admin name as the card title.
         Label17.Text = CStr(cm.ExecuteScalar)
+        cn.Close()
         Timer1.Start()
         DataGridView1.Font = New Font("Tahoma", 9)
         DataGridView1.DataSource = GetData("select * from motakefin")
@@ -120,6 +121,7 @@ Public Class frmmain
                 id = CInt(cm.ExecuteScalar)
                 txtid.Text = CStr(id + 1)
             End If
+            cn.Close()
 
 
         Catch ex As Exception
@@ -174,6 +176,7 @@ Public Class frmmain
             id = CInt(cm.ExecuteScalar)
             txtid.Text = CStr(id + 1)
         End If
+        cn.Close()
 
         If DataGridView1.Rows.Count = 0 Then Exit Sub
         DataGridView1.CurrentRow.Selected = True
@@ -250,6 +253,7 @@ Public Class frmmain
                     id = CInt(cm.ExecuteScalar)
                     txtid.Text = CStr(id + 1)
                 End If
+                cn.Close()
 
             End If
             DataGridView1.CurrentCell = DataGridView1(1, rw)
@@ -287,6 +291,7 @@ Public Class frmmain
                 id = CInt(cm.ExecuteScalar)
                 txtid.Text = CStr(id + 1)
             End If
+            cn.Close()
     End Sub
 
     Private Sub btnsearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnsearch.Click
@@ -371,6 +376,7 @@ Public Class frmmain
                 id = CInt(cm.ExecuteScalar)
                 txtid.Text = CStr(id + 1)
             End If
+            cn.Close()
 
         If DataGridView1.Rows.Count = 0 Then Exit Sub
         DataGridView1.CurrentRow.Selected = True

@@ -20,6 +20,7 @@ Public Class frmtanzim
         cmd.CommandText = "select chk from admin"
         cmd.Connection = con
         Dim tmp As String = cmd.ExecuteScalar
+        con.Close()
         ' Each Mid position here must match the position btnsave_Click writes for the same box, or
         ' settings would shift between checkboxes.
         If Mid(tmp, 2, 1) = "1" Then
@@ -165,6 +166,7 @@ Public Class frmtanzim
             cmd.Connection = con
             con.Open()
             Dim chk As String = cmd.ExecuteScalar
+            con.Close()
             Dim i As Integer = 1
             ' Flag i controls grid column i-1. Flag 1 is always "1", so column 0 always stays
             ' visible, and the flag order must match the column order of DataGridView1.
@@ -189,6 +191,7 @@ Public Class frmtanzim
         con.Open()
         cmd.Connection = con
         Dim pass As String = cmd.ExecuteScalar
+        con.Close()
         ' The password is written only when the current password matches and both new entries are
         ' equal.
         If txtramz.Text = pass And txtnramz1.Text = txtnramz2.Text Then
@@ -267,6 +270,7 @@ Public Class frmtanzim
             Dim id As Integer = cmd.ExecuteScalar
             frmmain.txtid.Text = id + 1
         End If
+        con.Close()
         ' CurrentRow is selected only when the grid has rows, since an empty grid has no current
         ' row.
         If frmmain.DataGridView1.Rows.Count = 0 Then

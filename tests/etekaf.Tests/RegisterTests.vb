@@ -40,6 +40,7 @@ Public Class RegisterTests
                    Assert.Equal("8", main.txtid.Text)
                    Assert.Equal(1, main.DataGridView1.Rows.Count)
                    Assert.Empty(ui.Messages)
+                   Assert.False(UI.DatabaseHeld())
                End Sub)
     End Sub
 
@@ -81,6 +82,7 @@ Public Class RegisterTests
                    Assert.False(main.txtid.ReadOnly)
                    Assert.True(main.btnsave.Enabled And main.btndelete.Enabled)
                    Assert.Equal("3", main.txtid.Text)
+                   Assert.False(UI.DatabaseHeld())
                End Sub)
     End Sub
 
@@ -104,6 +106,7 @@ Public Class RegisterTests
                    Assert.Equal(1, main.DataGridView1.Rows.Count)
                    Assert.Equal("3", main.txtid.Text)
                    Assert.Equal(2, ui.Messages.Count)
+                   Assert.False(UI.DatabaseHeld())
                End Sub)
     End Sub
 
@@ -117,6 +120,7 @@ Public Class RegisterTests
                    main.txtaddress.Text = "y"
                    main.btnclear.PerformClick()
                    Assert.Equal({"5", "", ""}, {main.txtid.Text, main.txtname.Text, main.txtaddress.Text})
+                   Assert.False(UI.DatabaseHeld())
                End Sub)
     End Sub
 
@@ -136,6 +140,7 @@ Public Class RegisterTests
                    main.btnup.PerformClick()
                    Assert.Equal(2, main.DataGridView1.Rows.Count)
                    Assert.Equal("3", main.txtid.Text)
+                   Assert.False(UI.DatabaseHeld())
                End Sub)
     End Sub
 

@@ -101,6 +101,7 @@ Public Class SettingsTests
                    ui.Answers.Enqueue(DialogResult.Yes)
                    main.btndelete.PerformClick()
                    Dim settings = OpenSettings(main)
+                   Assert.False(UI.DatabaseHeld())
 
                    ui.Answers.Enqueue(DialogResult.No)
                    settings.btnbazgardani.PerformClick()
@@ -114,6 +115,7 @@ Public Class SettingsTests
                    Assert.Equal(2, UI.Rows().Length)
                    Assert.Equal(2, main.DataGridView1.Rows.Count)
                    Assert.Equal("3", main.txtid.Text)
+                   Assert.False(UI.DatabaseHeld())
                End Sub)
     End Sub
 

@@ -87,6 +87,11 @@ Friend Class UI
         Return etekaf.connection_codes.GetData("select * from motakefin order by ID").Select()
     End Function
 
+    ''' <summary>True while the program holds Data.sdf open, as a connection that is never closed does.</summary>
+    Friend Shared Function DatabaseHeld() As Boolean
+        Return Directory.GetFiles("/proc/self/fd").Any(Function(fd) Convert.ToString(Mono.Unix.UnixPath.TryReadLink(fd)).EndsWith("/Data.sdf"))
+    End Function
+
     Friend Shared Function Admin() As DataRow
         Return etekaf.connection_codes.GetData("select * from admin").Rows(0)
     End Function
