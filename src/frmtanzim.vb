@@ -157,7 +157,7 @@ Public Class frmtanzim
             End If
             ' Doubling each quote lets a mosque name that contains an apostrophe stay inside the
             ' N'...' literal.
-            connection_codes.SetData("update admin set chk=N'" & str & "',name=N'" & txtname.Text.Replace("'", "''") & "'")
+            If connection_codes.SetData("update admin set chk=N'" & str & "',name=N'" & txtname.Text.Replace("'", "''") & "'") = False Then Exit Sub
             Dim con As New SqlCeConnection
             Dim cmd As New SqlCeCommand
             con.ConnectionString = "Data Source=" + Application.StartupPath + "\Data.sdf"
@@ -180,6 +180,7 @@ Public Class frmtanzim
             frmmain.Label17.Text = txtname.Text
             MessageBox.Show("تنظیمات با موفقیت ذخیره شد.", "پیام", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RtlReading Or MessageBoxOptions.RightAlign)
         Catch ex As Exception
+            MessageBox.Show(ex.Message, "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RtlReading Or MessageBoxOptions.RightAlign)
         End Try
     End Sub
 
@@ -195,7 +196,7 @@ Public Class frmtanzim
         ' The password is written only when the current password matches and both new entries are
         ' equal.
         If txtramz.Text = pass And txtnramz1.Text = txtnramz2.Text Then
-            connection_codes.SetData("update admin set password=N'" & txtnramz1.Text.Replace("'", "''") & "'")
+            If connection_codes.SetData("update admin set password=N'" & txtnramz1.Text.Replace("'", "''") & "'") = False Then Exit Sub
             MessageBox.Show("رمز با موفقیت تغییر داده شد.", "پیام", MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1, MessageBoxOptions.RtlReading Or MessageBoxOptions.RightAlign)
         Else
             ' Only one warning is shown, and a wrong current password is reported before a

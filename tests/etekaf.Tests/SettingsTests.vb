@@ -42,6 +42,12 @@ Public Class SettingsTests
                    Assert.Equal({True, False, True, True, True, True, True, True, True, True, False, True},
                                 {settings.chkname, settings.chkfamily, settings.chkpedar, settings.chkmelli, settings.chktahsilat, settings.chkshoghl,
                                  settings.chktelefon, settings.chksen, settings.chktahol, settings.chktedad, settings.chkemail, settings.chkaddress}.Select(Function(box) box.Checked))
+
+                   ' With frmmain closed the columns can't be applied: that failure is reported, not dropped.
+                   main.Close()
+                   settings.btnsave.PerformClick()
+                   Assert.Equal(2, ui.Messages.Count)
+                   Assert.NotEqual(ui.Messages(0), ui.Messages(1))
                End Sub)
     End Sub
 
