@@ -220,9 +220,10 @@ Public Class frmmain
                 btndelete.Enabled = False
                 btnsave.Enabled = False
             ElseIf u = 1 Then
+                ' A failed update keeps edit mode and the fields, so the entry can be corrected and saved again.
+                If SetData("Update motakefin set name='" + SqlText(Trim(txtname.Text)) + "', family= '" + SqlText(Trim(txtfamily.Text)) + "',pedar= '" + SqlText(Trim(txtpedar.Text)) + "', melli= '" + SqlText(Trim(txtmelli.Text)) + "', tahsilat= '" + SqlText(Trim(txttahsilat.Text)) + "', shoghl= '" + SqlText(Trim(txtshoghl.Text)) + "', telefon= '" + SqlText(Trim(txttelefon.Text)) + "', sen= '" + SqlText(Trim(txtsen.Text)) + "', tahol= '" + SqlText(cbotahol.SelectedItem) + "', email= '" + SqlText(Trim(txtemail.Text)) + "', tedad= '" + SqlText(Trim(txttedad.Text)) + "', address= '" + SqlText(Trim(txtaddress.Text)) + "'where ID='" + SqlText(ComboBox2.SelectedValue) + "'") = False Then Exit Sub
                 btnedit.Text = "ویرایش"
                 btnedit.Image = My.Resources.edit16
-                SetData("Update motakefin set name='" + SqlText(Trim(txtname.Text)) + "', family= '" + SqlText(Trim(txtfamily.Text)) + "',pedar= '" + SqlText(Trim(txtpedar.Text)) + "', melli= '" + SqlText(Trim(txtmelli.Text)) + "', tahsilat= '" + SqlText(Trim(txttahsilat.Text)) + "', shoghl= '" + SqlText(Trim(txtshoghl.Text)) + "', telefon= '" + SqlText(Trim(txttelefon.Text)) + "', sen= '" + SqlText(Trim(txtsen.Text)) + "', tahol= '" + SqlText(cbotahol.SelectedItem) + "', email= '" + SqlText(Trim(txtemail.Text)) + "', tedad= '" + SqlText(Trim(txttedad.Text)) + "', address= '" + SqlText(Trim(txtaddress.Text)) + "'where ID='" + SqlText(ComboBox2.SelectedValue) + "'")
                 u = 0
                 txtid.ReadOnly = False
                 txtname.Text = ""
