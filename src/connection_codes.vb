@@ -12,9 +12,9 @@ Module connection_codes
 
         comm.CommandText = sqlStr
 
-        connection.Open()
         Dim b = True
         Try
+            connection.Open()
             comm.ExecuteNonQuery()
         Catch ex As SqlCeException
             If ex.HResult = -2147217873 Then
