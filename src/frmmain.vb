@@ -450,7 +450,7 @@ Public Class frmmain
     End Sub
 
 
-    Private Sub txtmobile_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtsen.TextChanged
+    Private Sub txtsen_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtsen.TextChanged
 
     End Sub
 
@@ -510,7 +510,7 @@ Public Class frmmain
     ''' Builds the same table as btnprint_Click into rep.html in the program folder, overwriting it
     ''' each time, then loads it into a WebBrowser hosted on print.
     ''' </summary>
-    Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnchap.Click
+    Private Sub btnchap_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnchap.Click
         If DataGridView1.Rows.Count = 0 Then
             Exit Sub
         End If
@@ -604,7 +604,7 @@ Public Class frmmain
         System.Threading.Thread.CurrentThread.CurrentCulture = ci
     End Sub
 
-    Private Sub txtkart_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtid.KeyPress
+    Private Sub txtid_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtid.KeyPress
         ' Only ASCII digits 0–9 (codes 48–57) and Backspace (8) get through. The phone box below
         ' also allows space (32) and hyphen (45).
         If Asc(e.KeyChar) < 48 Or Asc(e.KeyChar) > 57 Then
