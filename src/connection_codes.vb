@@ -2,7 +2,7 @@ Imports System.Data.SqlServerCe
 Imports System.Globalization
 
 Module connection_codes
-    Public u As Integer
+    Public editMode As Integer
     Public connectionString As String = "Data Source=" + Application.StartupPath + "\Data.sdf;"
 
     Public Function SetData(ByVal sqlStr As String) As Boolean

@@ -192,7 +192,7 @@ Public Class frmmain
             ' save mode; the second click writes the fields back. While editing, txtid is
             ' read-only and Save and Delete are disabled, so no other action can use the
             ' half-edited fields.
-            If u = 0 Then
+            If editMode = 0 Then
 
 
                 ' ComboBox2 keeps the ID of the row being edited. The update's WHERE clause reads
@@ -216,15 +216,15 @@ Public Class frmmain
                 txtaddress.Text = DataGridView1.CurrentRow.Cells(12).Value.ToString()
                 btnedit.Text = "ذخیره"
                 btnedit.Image = My.Resources.ok16
-                u = 1
+                editMode = 1
                 btndelete.Enabled = False
                 btnsave.Enabled = False
-            ElseIf u = 1 Then
+            ElseIf editMode = 1 Then
                 ' A failed update keeps edit mode and the fields, so the entry can be corrected and saved again.
                 If SetData("Update motakefin set name='" + SqlText(Trim(txtname.Text)) + "', family= '" + SqlText(Trim(txtfamily.Text)) + "',pedar= '" + SqlText(Trim(txtpedar.Text)) + "', melli= '" + SqlText(Trim(txtmelli.Text)) + "', tahsilat= '" + SqlText(Trim(txttahsilat.Text)) + "', shoghl= '" + SqlText(Trim(txtshoghl.Text)) + "', telefon= '" + SqlText(Trim(txttelefon.Text)) + "', sen= '" + SqlText(Trim(txtsen.Text)) + "', tahol= '" + SqlText(cbotahol.SelectedItem) + "', email= '" + SqlText(Trim(txtemail.Text)) + "', tedad= '" + SqlText(Trim(txttedad.Text)) + "', address= '" + SqlText(Trim(txtaddress.Text)) + "'where ID='" + SqlText(ComboBox2.SelectedValue) + "'") = False Then Exit Sub
                 btnedit.Text = "ویرایش"
                 btnedit.Image = My.Resources.edit16
-                u = 0
+                editMode = 0
                 txtid.ReadOnly = False
                 txtname.Text = ""
                     txtfamily.Text = ""
