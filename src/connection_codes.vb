@@ -54,16 +54,13 @@ Module connection_codes
     End Sub
 
 
-    Public Function MiladiToShamsi2(ByVal MDate As DateTime) As String
+    Public Function MiladiToShamsi(ByVal MDate As DateTime) As String
         'شمسی کردن تاریخ میلادی
-        Dim sDate As String = ""
         Dim pc As New System.Globalization.PersianCalendar
         Dim Y As Integer = pc.GetYear(MDate)
         Dim M As Integer = pc.GetMonth(MDate)
         Dim d As Integer = pc.GetDayOfMonth(MDate)
-        sDate = Format(Y, "0000") & "-" & Format(M, "00") & "-" & Format(d, "00")
-
-        Return (sDate)
+        Return Format(Y, "0000") & "-" & Format(M, "00") & "-" & Format(d, "00")
 
     End Function
 

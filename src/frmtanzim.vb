@@ -224,7 +224,7 @@ Public Class frmtanzim
         Dim f As New SaveFileDialog
         ' The default name adds the Shamsi date to "Data", so backups taken on different days get
         ' different names.
-        f.FileName = "Data" & connection_codes.MiladiToShamsi2(Today) & ".sdf"
+        f.FileName = "Data" & connection_codes.MiladiToShamsi(Today) & ".sdf"
         f.Title = "انتخاب مکان ذخیره فایل پشتیبان"
         f.InitialDirectory = Application.StartupPath & "\backup\"
         f.Filter = "Database files (*.sdf)|*.sdf"

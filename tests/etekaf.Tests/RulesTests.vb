@@ -10,7 +10,7 @@ Public Class RulesTests
     <Fact>
     Public Sub Persian_dates_are_padded_and_an_omitted_date_is_today()
         Assert.Equal("1403/10/01", etekaf.persian.PersianDate(#12/21/2024#))
-        Assert.Equal("1403-10-01", etekaf.connection_codes.MiladiToShamsi2(#12/21/2024#))
+        Assert.Equal("1403-10-01", etekaf.connection_codes.MiladiToShamsi(#12/21/2024#))
         Assert.Equal(etekaf.persian.PersianDate(Today), etekaf.persian.PersianDate())
     End Sub
 
