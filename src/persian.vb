@@ -39,19 +39,19 @@ Module persian
 
             If ShowDayWeek Then
                 Select Case PC.GetDayOfWeek(InDate)
-                    Case CInt("1")
+                    Case DayOfWeek.Monday
                         Result = "دوشنبه "
-                    Case CInt("2")
+                    Case DayOfWeek.Tuesday
                         Result = "سه شنبه "
-                    Case CInt("3")
+                    Case DayOfWeek.Wednesday
                         Result = "چهارشنبه "
-                    Case CInt("4")
+                    Case DayOfWeek.Thursday
                         Result = "پنج شنبه "
-                    Case CInt("5")
+                    Case DayOfWeek.Friday
                         Result = "جمعه "
-                    Case CInt("6")
+                    Case DayOfWeek.Saturday
                         Result = "شنبه "
-                    Case CInt("0")
+                    Case DayOfWeek.Sunday
                         Result = "يکشنبه "
                 End Select
             End If
