@@ -32,7 +32,7 @@ Public Class frmmain
         ' repeated after every save, edit, delete, clear and refresh, so txtid always proposes the
         ' next number. The user can still type another number before saving.
         If IsDBNull(cm.ExecuteScalar) Then
-            txtid.Text = CStr(1)
+            txtid.Text = "1"
         Else
             ' ExecuteScalar runs the query a second time here to read the value.
             id = CInt(cm.ExecuteScalar)
@@ -45,7 +45,7 @@ Public Class frmmain
         ' btnsearch_Click matches no branch.
         ComboBox1.SelectedItem = "نام خانوادگی"
         cbotahol.SelectedItem = "مجرد"
-        Label8.Text = "" + persian.PersianDateString(Today(), False)
+        Label8.Text = persian.PersianDateString(Today(), False)
 
         cm.CommandText = "select name from admin"
         cm.Connection = cn
@@ -116,7 +116,7 @@ Public Class frmmain
             cn.Open()
             cm.Connection = cn
             If IsDBNull(cm.ExecuteScalar) Then
-                txtid.Text = CStr(1)
+                txtid.Text = "1"
             Else
                 id = CInt(cm.ExecuteScalar)
                 txtid.Text = CStr(id + 1)
@@ -171,7 +171,7 @@ Public Class frmmain
         cn.Open()
         cm.Connection = cn
         If IsDBNull(cm.ExecuteScalar) Then
-            txtid.Text = CStr(1)
+            txtid.Text = "1"
         Else
             id = CInt(cm.ExecuteScalar)
             txtid.Text = CStr(id + 1)
@@ -249,7 +249,7 @@ Public Class frmmain
                 cn.Open()
                 cm.Connection = cn
                 If IsDBNull(cm.ExecuteScalar) Then
-                    txtid.Text = CStr(1)
+                    txtid.Text = "1"
                 Else
                     id = CInt(cm.ExecuteScalar)
                     txtid.Text = CStr(id + 1)
@@ -287,7 +287,7 @@ Public Class frmmain
             cn.Open()
             cm.Connection = cn
             If IsDBNull(cm.ExecuteScalar) Then
-                txtid.Text = CStr(1)
+                txtid.Text = "1"
             Else
                 id = CInt(cm.ExecuteScalar)
                 txtid.Text = CStr(id + 1)
@@ -372,7 +372,7 @@ Public Class frmmain
             cn.Open()
             cm.Connection = cn
             If IsDBNull(cm.ExecuteScalar) Then
-                txtid.Text = CStr(1)
+                txtid.Text = "1"
             Else
                 id = CInt(cm.ExecuteScalar)
                 txtid.Text = CStr(id + 1)

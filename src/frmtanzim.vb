@@ -92,9 +92,8 @@ Public Class frmtanzim
     ''' </summary>
     Private Sub btnsave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnsave.Click
         Try
-            ' The integer 1 converts implicitly to the string "1", so the leading flag is always
-            ' set.
-            Dim str As String = 1
+            ' The leading flag is always set.
+            Dim str As String = "1"
             If chkname.Checked Then
                 str = str & 1
             Else
@@ -266,7 +265,7 @@ Public Class frmtanzim
         ' On an empty table max(ID) is DBNull, so the next ID starts at 1. Otherwise it is max +
         ' 1, for example 41 gives 42.
         If IsDBNull(cmd.ExecuteScalar) Then
-            frmmain.txtid.Text = 1
+            frmmain.txtid.Text = "1"
         Else
             Dim id As Integer = cmd.ExecuteScalar
             frmmain.txtid.Text = id + 1
