@@ -19,66 +19,66 @@ Public Class frmtanzim
         txtname.Text = cmd.ExecuteScalar
         cmd.CommandText = "select chk from admin"
         cmd.Connection = con
-        Dim tmp As String = cmd.ExecuteScalar
+        Dim chk As String = cmd.ExecuteScalar
         con.Close()
         ' Each Mid position here must match the position btnsave_Click writes for the same box, or
         ' settings would shift between checkboxes.
-        If Mid(tmp, 2, 1) = "1" Then
+        If Mid(chk, 2, 1) = "1" Then
             chkname.Checked = True
         Else
             chkname.Checked = False
         End If
-        If Mid(tmp, 3, 1) = "1" Then
+        If Mid(chk, 3, 1) = "1" Then
             chkfamily.Checked = True
         Else
             chkfamily.Checked = False
         End If
-        If Mid(tmp, 4, 1) = "1" Then
+        If Mid(chk, 4, 1) = "1" Then
             chkpedar.Checked = True
         Else
             chkpedar.Checked = False
         End If
-        If Mid(tmp, 5, 1) = "1" Then
+        If Mid(chk, 5, 1) = "1" Then
             chkmelli.Checked = True
         Else
             chkmelli.Checked = False
         End If
-        If Mid(tmp, 6, 1) = "1" Then
+        If Mid(chk, 6, 1) = "1" Then
             chktahsilat.Checked = True
         Else
             chktahsilat.Checked = False
         End If
-        If Mid(tmp, 7, 1) = "1" Then
+        If Mid(chk, 7, 1) = "1" Then
             chkshoghl.Checked = True
         Else
             chkshoghl.Checked = False
         End If
-        If Mid(tmp, 8, 1) = "1" Then
+        If Mid(chk, 8, 1) = "1" Then
             chktelefon.Checked = True
         Else
             chktelefon.Checked = False
         End If
-        If Mid(tmp, 9, 1) = "1" Then
+        If Mid(chk, 9, 1) = "1" Then
             chksen.Checked = True
         Else
             chksen.Checked = False
         End If
-        If Mid(tmp, 10, 1) = "1" Then
+        If Mid(chk, 10, 1) = "1" Then
             chktahol.Checked = True
         Else
             chktahol.Checked = False
         End If
-        If Mid(tmp, 11, 1) = "1" Then
+        If Mid(chk, 11, 1) = "1" Then
             chktedad.Checked = True
         Else
             chktedad.Checked = False
         End If
-        If Mid(tmp, 12, 1) = "1" Then
+        If Mid(chk, 12, 1) = "1" Then
             chkemail.Checked = True
         Else
             chkemail.Checked = False
         End If
-        If Mid(tmp, 13, 1) = "1" Then
+        If Mid(chk, 13, 1) = "1" Then
             chkaddress.Checked = True
         Else
             chkaddress.Checked = False
