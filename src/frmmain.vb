@@ -569,26 +569,26 @@ Public Class frmmain
                 xlAPP.Visible = True
                 Dim xlWkb As Microsoft.Office.Interop.Excel.Workbook = xlAPP.Workbooks.Add
                 Dim xlSht As Microsoft.Office.Interop.Excel.Worksheet = CType(xlWkb.ActiveSheet, Microsoft.Office.Interop.Excel.Worksheet)
-                Dim stc, sts As Integer
-                stc = 0
-                sts = 0
+                Dim sheetColumn, gridRow As Integer
+                sheetColumn = 0
+                gridRow = 0
                 For Each clh As DataGridViewColumn In DataGridView1.Columns
                     If clh.Visible = True Then
-                        stc += 1
-                        ' Row 1 holds the headers, and grid row n goes to sheet row n + 1. stc
-                        ' counts only visible columns, so sheet columns stay contiguous: with grid
-                        ' columns 0, 2 and 5 visible, they land in A, B and C.
-                        xlSht.Cells(1, stc) = clh.HeaderText
-                        xlSht.Cells(1, stc).font.bold = True
+                        sheetColumn += 1
+                        ' Row 1 holds the headers, and grid row n goes to sheet row n + 1.
+                        ' sheetColumn counts only visible columns, so sheet columns stay
+                        ' contiguous: with grid columns 0, 2 and 5 visible, they land in A, B and C.
+                        xlSht.Cells(1, sheetColumn) = clh.HeaderText
+                        xlSht.Cells(1, sheetColumn).font.bold = True
                     End If
                 Next
                 For Each row As DataGridViewRow In DataGridView1.Rows
-                    sts += 1
-                    stc = 0
-                    For Each clh As DataGridViewCell In row.Cells
-                        If clh.Visible = True Then
-                            stc += 1
-                            xlSht.Cells(sts + 1, stc) = clh.Value
+                    gridRow += 1
+                    sheetColumn = 0
+                    For Each cel As DataGridViewCell In row.Cells
+                        If cel.Visible = True Then
+                            sheetColumn += 1
+                            xlSht.Cells(gridRow + 1, sheetColumn) = cel.Value
                         End If
                     Next
                 Next
