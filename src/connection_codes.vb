@@ -12,23 +12,23 @@ Module connection_codes
 
         comm.CommandText = sqlStr
 
-        Dim b = True
+        Dim succeeded = True
         Try
             connection.Open()
             comm.ExecuteNonQuery()
         Catch ex As SqlCeException
             If ex.HResult = -2147217873 Then
-                b = False
+                succeeded = False
                 MessageBox.Show("شماره ثبت وارد شده تکراری است!", "خطا", MessageBoxButtons.OK, MessageBoxIcon.Error, MessageBoxDefaultButton.Button1, MessageBoxOptions.RightAlign Or MessageBoxOptions.RtlReading)
             Else
-            b = False
+            succeeded = False
             MessageBox.Show("Error Connecting To Database: " & ex.Message & " ErrorCode: " & ex.HResult)
             End If
         Finally
             connection.Close()
             connection.Dispose()
         End Try
-        Return b
+        Return succeeded
     End Function
 
     'query like command of database 
