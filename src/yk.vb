@@ -4,15 +4,13 @@ Public Module yk
     ''' </summary>
     Public Function ConvertCharPersianToArabic(ByVal Input As String) As String
         'ي
-        Dim cout As String = Input.Trim.Replace(Convert.ToChar(1740), Convert.ToChar(1610))
-        Return cout.Replace(Convert.ToChar(1705), Convert.ToChar(1603))
+        Return Input.Trim.Replace(Convert.ToChar(1740), Convert.ToChar(1610)).Replace(Convert.ToChar(1705), Convert.ToChar(1603))
     End Function
     ''' <summary>
     ''' Reverses the mapping above and also trims.
     ''' </summary>
     Public Function ConvertCharArabicToPersian(ByVal Input As String) As String
-        Dim cout As String = Input.Trim.Replace(Convert.ToChar(1610), Convert.ToChar(1740))
-        Return cout.Replace(Convert.ToChar(1603), Convert.ToChar(1705))
+        Return Input.Trim.Replace(Convert.ToChar(1610), Convert.ToChar(1740)).Replace(Convert.ToChar(1603), Convert.ToChar(1705))
     End Function
 
 
